@@ -1,6 +1,6 @@
 ' Stand-in for Telerik's RadWindowManager: takes the markup's attributes and writes the client side
-' that the page calls: radopen(url, name) opens url in a window and returns it, with setSize, center
-' and close; the title bar drags the window when Behaviors holds Move.
+' that the page calls: radopen(url, name) opens url in a window and returns it, with setSize and
+' center; the title bar drags the window when Behaviors holds Move.
 Public Class RadWindowManager
     Inherits WebControl
 
@@ -11,9 +11,9 @@ Public Class RadWindowManager
 
     Private Const ClientScript As String = "
 function radopen(url, name) {
-    var m = $settings, d = document, overlay = null, el = d.createElement('div');
+    var m = $settings, d = document, el = d.createElement('div');
     if (m.modal) {
-        overlay = d.body.appendChild(d.createElement('div'));
+        var overlay = d.body.appendChild(d.createElement('div'));
         overlay.className = 'TelerikModalOverlay';
         overlay.style.cssText = 'position:fixed;left:0;top:0;width:100%;height:100%;z-index:7001';
     }
@@ -30,8 +30,7 @@ function radopen(url, name) {
         center: function () {
             el.style.left = (innerWidth - el.offsetWidth) / 2 + 'px';
             el.style.top = (innerHeight - el.offsetHeight) / 2 + 'px';
-        },
-        close: function () { el.remove(); if (overlay) overlay.remove(); }
+        }
     };
     el.style.width = m.width;
     el.style.height = m.height;
